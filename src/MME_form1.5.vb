@@ -1,0 +1,460 @@
+Option Explicit On
+
+Imports System.Drawing.Drawing2D
+Imports System.Data
+Imports Microsoft.Win32
+
+Partial Public Class MME_form1
+    Inherits System.Windows.Forms.Form
+
+    Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click, Button2.Click
+        Dim a As New ColorDialog 'get background color
+        If sender.Equals(Button1) Then 'set colors to current
+            a.Color = MenuPicPanel.BackColor
+        Else
+            a.Color = MenuBack.BackColor
+        End If
+
+        If a.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If sender.name = "Button1" Then 'menu colorr
+                Button1.BackColor = a.Color
+                ' Alpha comes from the 0–1 transparency value, for example 0.5 * 255 = 127.5,
+                ' which rounds to 128. FromArgb throws outside 0–255, so the value must stay
+                ' within 0–1. The button swatch keeps the opaque color.
+                MenuPicPanel.BackColor = Color.FromArgb(Convert.ToInt32(NumericUpDown7.Value * 255), a.Color.R, a.Color.G, a.Color.B)
+            Else
+                Button2.BackColor = a.Color
+                ' Clears the background image so that the chosen color becomes visible.
+                MenuBack.BackgroundImage = Nothing
+                MenuBack.BackColor = Color.FromArgb(Convert.ToInt32(NumericUpDown12.Value * 255), a.Color.R, a.Color.G, a.Color.B)
+            End If
+        End If
+    End Sub
+
+    Private Sub NumericUpDown3_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles label_left.KeyUp, label_top.KeyUp, label_width.KeyUp, label_height.KeyUp 'size/pos
+        ' All four fields are applied together, and only when Enter is pressed.
+        If e.KeyCode = Windows.Forms.Keys.Enter Then
+            lastlabel.Left = Convert.ToInt32(label_left.Value)
+            lastlabel.Top = Convert.ToInt32(label_top.Value)
+            lastlabel.Width = Convert.ToInt32(label_width.Value)
+            lastlabel.Height = Convert.ToInt32(label_height.Value)
+            check_ctrl()
+            hilight_cntrl()
+            draw_background(True)
+        End If
+    End Sub
+
+    Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuAlign_cb.SelectedIndexChanged 'move the menupic to the correct location based on alignment
+        menu_align()
+    End Sub
+
+    Private Sub menu_align()
+        Select Case MenuAlign_cb.Text
+            Case "centerx centery"
+                ' CInt rounds halves to even. For example, (640 - 301) / 2 = 169.5 becomes 170,
+                ' and 168.5 becomes 168.
+                MenuPicPanel.Top = CInt((MenuBack.Height - MenuPicPanel.Height) / 2)
+                MenuPicPanel.Left = CInt((MenuBack.Width - MenuPicPanel.Width) / 2)
+            Case "centerx bottom", "bottom", "middle bottom"
+                ' This goes negative when the menu is taller than the backdrop. Alignment text
+                ' that matches no case leaves the position unchanged.
+                MenuPicPanel.Top = MenuBack.Height - MenuPicPanel.Height
+                MenuPicPanel.Left = CInt((MenuBack.Width / 2) - (MenuPicPanel.Width / 2))
+            Case "centerx top", "top", "middle top"
+                MenuPicPanel.Top = 0
+                MenuPicPanel.Left = CInt((MenuBack.Width / 2) - (MenuPicPanel.Width / 2))
+            Case "left top"
+                MenuPicPanel.Left = 0
+                MenuPicPanel.Top = 0
+            Case "left bottom"
+                MenuPicPanel.Left = 0
+                MenuPicPanel.Top = MenuBack.Height - MenuPicPanel.Height
+            Case "left centery", "left"
+                MenuPicPanel.Left = 0
+                MenuPicPanel.Top = CInt((MenuBack.Height - MenuPicPanel.Height) / 2)
+            Case "right top"
+                MenuPicPanel.Top = 0
+                MenuPicPanel.Left = MenuBack.Width - MenuPicPanel.Width
+            Case "right bottom"
+                MenuPicPanel.Left = MenuBack.Width - MenuPicPanel.Width
+                MenuPicPanel.Top = MenuBack.Height - MenuPicPanel.Height
+            Case "right centery", "right"
+                MenuPicPanel.Left = MenuBack.Width - MenuPicPanel.Width
+                MenuPicPanel.Top = CInt((MenuBack.Height - MenuPicPanel.Height) / 2)
+        End Select
+    End Sub
+
+    Private Sub NumericUpDown12_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDown12.ValueChanged
+        ' Only the alpha changes; the RGB values already on the panel are kept.
+        MenuBack.BackColor = Color.FromArgb(Convert.ToInt32(NumericUpDown12.Value * 255), MenuBack.BackColor.R, MenuBack.BackColor.G, MenuBack.BackColor.B)
+    End Sub
+
+    Sub Form1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        ' Nudging works only while key_allow is set. In that state, e.Handled is set for every
+        ' key, not just arrows and Delete.
+        If key_allow Then
+            If e.KeyCode = Windows.Forms.Keys.Up Or e.KeyCode = Windows.Forms.Keys.Down Or e.KeyCode = Windows.Forms.Keys.Left Or e.KeyCode = Windows.Forms.Keys.Right Then
+                ' With Alt held, the arrows resize by one pixel: Up shrinks the height and Left
+                ' shrinks the width. Without Alt they move the item by one pixel.
+                If My.Computer.Keyboard.AltKeyDown Then 'resize labels
+                    ' sel_items must hold only Labels whose Tag is a Menuitem; any other control
+                    ' fails the cast.
+                    For Each piece As System.Windows.Forms.Label In sel_items
+                        Dim mentry As Menuitem = CType(piece.Tag, Menuitem)
+                        ' Locked items are skipped.
+                        If mentry.Mlocked = False Then
+                            If e.KeyCode = Windows.Forms.Keys.Up Then piece.Height -= 1
+                            If e.KeyCode = Windows.Forms.Keys.Down Then piece.Height += 1
+                            If e.KeyCode = Windows.Forms.Keys.Left Then piece.Width -= 1
+                            If e.KeyCode = Windows.Forms.Keys.Right Then piece.Width += 1
+                        End If
+                    Next
+                Else 'move label pos
+                    For Each piece As System.Windows.Forms.Label In sel_items
+                        Dim mentry As Menuitem = CType(piece.Tag, Menuitem)
+                        If mentry.Mlocked = False Then
+                            If e.KeyCode = Windows.Forms.Keys.Up Then piece.Top -= 1
+                            If e.KeyCode = Windows.Forms.Keys.Down Then piece.Top += 1
+                            If e.KeyCode = Windows.Forms.Keys.Left Then piece.Left -= 1
+                            If e.KeyCode = Windows.Forms.Keys.Right Then piece.Left += 1
+                        End If
+                    Next
+                End If
+
+                check_ctrl()
+                hilight_cntrl()
+                draw_background(True)
+            End If
+
+            If e.KeyCode = Windows.Forms.Keys.Delete Then
+                DeleteMenuItem()
+            End If
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub DeleteItemToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteItemToolStripMenuItem.Click
+        DeleteMenuItem()
+        draw_background(True)
+    End Sub
+
+    Private Sub SelectImageToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectImageToolStripMenuItem.Click 'background for label
+        ' Nothing happens when the menu has no items yet.
+        If MenuPicPanel.Controls.Count = 0 Then
+            Exit Sub
+        End If
+
+        Dim image_dialog As New OpenFileDialog
+
+
+        image_dialog.Filter = "image files (*.tga)(*.jpg)|*.tga;*.jpg"
+        image_dialog.InitialDirectory = basepath & "\textures"
+
+        If image_dialog.ShowDialog <> Windows.Forms.DialogResult.OK Then
+            Exit Sub
+        End If
+
+        ' The same Bitmap instance is assigned to every selected label, so they all share one
+        ' image object.
+        Dim bmp As Bitmap = DevIL.DevIL.LoadBitmap(image_dialog.FileName)
+        ' Rotate180FlipX is the same as a vertical flip. It applies only to names ending in
+        ' lowercase ".tga".
+        If image_dialog.FileName.EndsWith(".tga") Then
+            bmp.RotateFlip(RotateFlipType.Rotate180FlipX)
+        End If
+        Dim null_shader As Boolean
+
+        For Each piece As System.Windows.Forms.Label In sel_items
+            Dim mentry As Menuitem = CType(piece.Tag, Menuitem)
+            piece.BackgroundImageLayout = ImageLayout.Stretch
+            piece.BackgroundImage = bmp
+            null_shader = False
+
+            Dim mtext As New TextBox
+            mtext.Text = mentry.Mboxtext
+            ' The TextBox is used only to split the text into lines and join it back.
+            Dim strArry As String() = mtext.Lines
+            Dim linetxt As String = image_dialog.FileName.ToString
+            ' Makes the path relative to basepath and uses forward slashes. For example, basepath
+            ' "C:\g\main" and file "C:\g\main\textures\m\bg.tga" give: shader  "textures/m/bg.tga"
+            ' (with a trailing space).
+            linetxt = Replace(linetxt, basepath & "\", "")
+            linetxt = "shader  """ & Replace(linetxt, "\", "/") & """ "
+
+            ' Every line that starts with "shader" is replaced. If no line does, the new line is
+            ' appended on a new line instead.
+            For x As Integer = 0 To strArry.GetUpperBound(0)
+                If strArry(x).StartsWith("shader") Then
+                    strArry(x) = linetxt
+                    null_shader = True
+                End If
+            Next x
+            If null_shader Then
+                mtext.Lines = strArry
+            Else
+                mtext.Text += vbCrLf + linetxt
+            End If
+
+
+            mentry.Mboxtext = mtext.Text
+
+            piece.Tag = mentry
+        Next
+
+        ItemPanel_update(lastlabel)
+        draw_background(True)
+    End Sub
+
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
+        ' An empty first slot means nothing is selected.
+        If sel_items(0) Is Nothing Then Exit Sub
+        For Each piece As System.Windows.Forms.Label In sel_items
+            piece.Visible = False
+            draw_background(True)
+        Next
+    End Sub
+
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
+        Dim piece As System.Windows.Forms.Label
+        ' Every child of MenuPicPanel must be a Label for this loop to run.
+        For Each piece In MenuPicPanel.Controls
+            piece.Visible = True
+            draw_background(True)
+        Next
+    End Sub
+
+    Private Sub showitems_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles showitems.Click
+        For Each piece As System.Windows.Forms.Label In sel_items
+            piece.Visible = True
+            draw_background(True)
+        Next
+    End Sub
+
+    Private Sub SendToBackToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SendToBackToolStripMenuItem.Click
+        If lastlabel Is Nothing Then
+            Exit Sub
+        End If
+
+        ' ListView1 order mirrors the stacking order. An item can belong to only one ListView at a
+        ' time, so each item is removed before it is added to temp.
+        Dim temp As New ListView
+        ' The entry that is currently first stays first. The selected entry goes second, followed
+        ' by the rest in their old order.
+        Dim itm As ListViewItem = ListView1.Items.Item(0)
+        ListView1.Items.Remove(itm)
+        temp.Items.Add(itm)
+        itm = lastmenuitem.Mitem
+        ListView1.Items.Remove(itm)
+        temp.Items.Add(itm)
+        For Each itm In ListView1.Items
+            ListView1.Items.Remove(itm)
+            temp.Items.Add(itm)
+        Next
+        ListView1.Items.Clear()
+        For Each itm In temp.Items
+            temp.Items.Remove(itm)
+            ListView1.Items.Add(itm)
+        Next
+
+        lastlabel.SendToBack()
+        temp.Dispose()
+        draw_background(True)
+    End Sub
+
+    Private Sub BringToFrontToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BringToFrontToolStripMenuItem.Click
+        If lastlabel Is Nothing Then
+            Exit Sub
+        End If
+
+        Dim temp As New ListView
+        Dim itm As ListViewItem = lastmenuitem.Mitem
+
+        ' All other entries keep their relative order, and the selected entry is appended last,
+        ' matching BringToFront.
+        For Each listitm As ListViewItem In ListView1.Items
+            If Not listitm.Equals(itm) Then
+                ListView1.Items.Remove(listitm)
+                temp.Items.Add(listitm)
+            End If
+        Next
+        ListView1.Items.Remove(itm)
+        temp.Items.Add(itm)
+
+        ListView1.Items.Clear()
+        For Each itm In temp.Items
+            temp.Items.Remove(itm)
+            ListView1.Items.Add(itm)
+        Next
+
+        lastlabel.BringToFront()
+        temp.Dispose()
+        draw_background(True)
+    End Sub
+
+    Private Sub TextBox5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles label_textbox.TextChanged
+        ' Every keystroke stores and saves the item text.
+        lastmenuitem.Mboxtext = label_textbox.Text
+        SaveMenuItems()
+    End Sub
+
+    Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_tb.TextChanged
+        If lastlabel Is Nothing Then
+            Exit Sub
+        End If
+
+        lastmenuitem.Mcmd = Cmd_tb.Text
+        SaveMenuItems()
+    End Sub
+
+    Private Sub TextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cvar_tb.TextChanged
+        If lastlabel Is Nothing Then
+            Exit Sub
+        End If
+
+        lastmenuitem.Mcvar = cvar_tb.Text
+        SaveMenuItems()
+    End Sub
+
+    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelBorder_cb.SelectedIndexChanged
+        If lastlabel Is Nothing Then
+            Exit Sub
+        End If
+
+        ' The border name is stored verbatim. The preview only approximates it: RAISED shows as a
+        ' single line, and both 3D and INDENT show as Fixed3D. Any other name leaves the preview
+        ' style as it is.
+        lastmenuitem.Mborder = LabelBorder_cb.Text
+        SaveMenuItems()
+
+        Select Case LabelBorder_cb.Text
+            Case "NONE"
+                lastlabel.BorderStyle = BorderStyle.None
+            Case "RAISED"
+                lastlabel.BorderStyle = BorderStyle.FixedSingle
+            Case "3D_BORDER", "INDENT_BORDER"
+                lastlabel.BorderStyle = BorderStyle.Fixed3D
+        End Select
+    End Sub
+
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles class_cb.SelectedIndexChanged
+        If lastlabel Is Nothing Then
+            Exit Sub
+        End If
+
+        ' The class is saved even for locked items. Only the list icon update is skipped for them.
+        lastmenuitem.Mclass = class_cb.Text
+        SaveMenuItems()
+
+        If lastmenuitem.Mlocked Then
+            Exit Sub
+        End If
+
+        ' Indexes refer to the ListView image list. A class not listed here keeps its previous
+        ' icon.
+        Select Case class_cb.Text
+            Case "Label"
+                lastmenuitem.Mitem.ImageIndex = 1
+            Case "Button"
+                lastmenuitem.Mitem.ImageIndex = 2
+            Case "CheckBox"
+                lastmenuitem.Mitem.ImageIndex = 3
+            Case "Field"
+                lastmenuitem.Mitem.ImageIndex = 4
+            Case "List"
+                lastmenuitem.Mitem.ImageIndex = 5
+            Case "ListBox"
+                lastmenuitem.Mitem.ImageIndex = 6
+            Case "Slider"
+                lastmenuitem.Mitem.ImageIndex = 7
+            Case "PulldownMenuContainer"
+                lastmenuitem.Mitem.ImageIndex = 8
+            Case "FakkBindList"
+                lastmenuitem.Mitem.ImageIndex = 9
+            Case "FakkLoadGameClass"
+                lastmenuitem.Mitem.ImageIndex = 10
+            Case "LANGameClass"
+                lastmenuitem.Mitem.ImageIndex = 11
+        End Select
+    End Sub
+
+    Private Sub ComboBox6_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Gfont_cb.TextChanged
+        If lastlabel Is Nothing Then
+            Exit Sub
+        End If
+
+        ' Typing stores the font name only. Selecting from the list also applies the font, except
+        ' while loading.
+        lastmenuitem.Mgfont = Gfont_cb.Text
+        SaveMenuItems()
+    End Sub
+
+    Private Sub ComboBox5_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuBorder_cb.SelectedIndexChanged
+        Select Case MenuBorder_cb.Text
+            Case "NONE"
+                MenuPicPanel.BorderStyle = BorderStyle.None
+            Case "RAISED"
+                MenuPicPanel.BorderStyle = BorderStyle.FixedSingle
+            Case "3D_BORDER", "INDENT_BORDER"
+                MenuPicPanel.BorderStyle = BorderStyle.Fixed3D
+        End Select
+
+    End Sub
+
+    Private Sub FontsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FontsToolStripMenuItem.Click
+        TextEdit.ShowDialog()
+    End Sub
+
+    Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Gfont_cb.SelectedIndexChanged
+        If loading = False Then
+            label_font()
+        End If
+    End Sub
+
+    Private Sub label_font()
+        ' GetValue returns Nothing only when the font's registry key is absent, so an unknown name
+        ' leaves the label unchanged.
+        Dim fname As String = CType(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Mohaa Menu Editor\Fonts\" & Gfont_cb.Text, "fontfamily", ""), String)
+        If fname Is Nothing Then
+            Exit Sub
+        End If
+
+        Dim myFontFamily As New System.Drawing.FontFamily(fname)
+        Dim fsize As Single = CType(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Mohaa Menu Editor\Fonts\" & Gfont_cb.Text, "size", ""), Single)
+        Dim fstyle As FontStyle = CType(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Mohaa Menu Editor\Fonts\" & Gfont_cb.Text, "style", ""), FontStyle)
+        ' The size is read as pixels, and style holds FontStyle flags.
+        Dim myFont As New System.Drawing.Font(myFontFamily, fsize, fstyle, GraphicsUnit.Pixel)
+        lastlabel.Font = myFont
+        lastmenuitem.Mfont = myFont
+        SaveMenuItems()
+    End Sub
+
+
+    Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
+        If sel_items(0) Is Nothing Then Exit Sub
+        For Each piece As System.Windows.Forms.Label In sel_items
+            Dim mentry As Menuitem = CType(piece.Tag, Menuitem)
+            piece.BackgroundImage = Nothing
+
+            Dim mtext2 As New TextBox
+            Dim mtext As New TextBox
+            mtext2.Text = mentry.Mboxtext
+            Dim strArry As String() = mtext2.Lines
+
+            For x As Integer = 0 To strArry.GetUpperBound(0)
+                ' Lines that do not start with "shader" are kept in order, each followed by CRLF,
+                ' so the result always ends with a line break.
+                If Not strArry(x).StartsWith("shader") Then
+                    mtext.Text += strArry(x) + vbCrLf
+                End If
+            Next x
+            mentry.Mboxtext = mtext.Text
+            piece.Tag = mentry
+            ' The item panel is refreshed only when the active label is part of the selection.
+            If piece.Equals(lastlabel) Then
+                ItemPanel_update(piece)
+            End If
+            draw_background(True)
+        Next
+    End Sub
+
+End Class
