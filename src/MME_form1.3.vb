@@ -10,6 +10,27 @@ Partial Public Class MME_form1
     Public WithEvents lastlabel As System.Windows.Forms.Label
 #End Region
 
+    ''' <summary>
+    ''' What each canvas item carries in its Label's Tag: its list row, its label and the values
+    ''' that are saved to the menu file.
+    ''' </summary>
+    Public Class Menuitem
+        Public Mitem As ListViewItem
+        Public Mcntrl As Label
+        Public Mclass As String
+        Public Mtitle As String
+        Public MtextAlign As String
+        Public Mname As String
+        Public Mfont As Font
+        Public Mgfont As String
+        Public Mcmd As String
+        Public Mcvar As String
+        Public Mborder As String
+        Public Mboxtext As String
+        Public Mlocked As Boolean
+        Public Mtooltip As ToolTip
+    End Class
+
     Private Sub ListView1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView1.Click
         ' Click carries no position, so the screen cursor is mapped into list coordinates.
         Dim cursorpoint As Point = ListView1.PointToClient(Cursor.Position)

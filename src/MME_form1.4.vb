@@ -263,10 +263,9 @@ Partial Public Class MME_form1
 
         mycntrl.Size = New Size(w, h)
 
-        mycntrl.Top = x
-        mycntrl.Left = y
+        mycntrl.Left = x
+        mycntrl.Top = y
 
-        Title_tb.Text = Nothing
         bgcolor_label.BackColor = System.Drawing.Color.DodgerBlue
         fgcolor_label.BackColor = System.Drawing.Color.Yellow
         bg_alpha.Value = 1
@@ -305,6 +304,9 @@ Partial Public Class MME_form1
         listviewitem.Tag = lastlabel
         lastmenuitem = CType(lastlabel.Tag, Menuitem)
 
+        ' The title is cleared only once the new item is lastmenuitem, since its TextChanged
+        ' handler writes to lastmenuitem.
+        Title_tb.Text = Nothing
         label_textbox.Text = ""
         name_tb.Text = "default"
 
@@ -378,6 +380,41 @@ Partial Public Class MME_form1
             front.Mitem.Selected = True
 
         Next
+
+    End Sub
+
+    ''' <summary>
+    ''' Paints the menu picture behind the items: the menu's colour, then every visible item back
+    ''' to front in list order with its colour, image and text. The outlines are left out.
+    ''' </summary>
+    Private Sub draw_background(ByVal refresh As Boolean)
+
+        Dim bm As New System.Drawing.Bitmap(MenuPicPanel.Width, MenuPicPanel.Height)
+        Dim gr As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(bm)
+        Dim format As New StringFormat
+        Dim old As Image = MenuPicPanel.BackgroundImage
+
+        gr.Clear(MenuPicPanel.BackColor)
+        For n As Integer = 1 To ListView1.Items.Count - 1
+
+            Dim mypan As System.Windows.Forms.Label = ListView1.Items(n).Tag
+            If Not mypan.Visible Then Continue For
+            Dim rect As New Rectangle(mypan.Location, mypan.Size)
+            gr.FillRectangle(New SolidBrush(mypan.BackColor), rect)
+            If mypan.BackgroundImage IsNot Nothing Then gr.DrawImage(mypan.BackgroundImage, rect)
+            ' ContentAlignment holds one bit a place: 1, 16 and 256 are the left column, 2, 32 and
+            ' 512 the centre; below 16 is the top row and from 256 the bottom row.
+            Dim align As Integer = mypan.TextAlign
+            format.Alignment = If((align And &H111) <> 0, StringAlignment.Near, If((align And &H222) <> 0, StringAlignment.Center, StringAlignment.Far))
+            format.LineAlignment = If(align < 16, StringAlignment.Near, If(align < 256, StringAlignment.Center, StringAlignment.Far))
+            gr.DrawString(mypan.Text, mypan.Font, New SolidBrush(mypan.ForeColor), rect, format)
+
+        Next
+        gr.Dispose()
+
+        MenuPicPanel.BackgroundImage = bm
+        If old IsNot Nothing Then old.Dispose()
+        If refresh Then MenuPicPanel.Refresh()
 
     End Sub
 
@@ -489,7 +526,7 @@ Partial Public Class MME_form1
 
 #End Region
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim forcemenu As String
         Dim colorvalue As Integer
@@ -583,11 +620,12 @@ Partial Public Class MME_form1
 
             For Each foundFile As String In My.Computer.FileSystem.GetFiles(basepath + "\fonts")
 
-                ' Only the last path segment is kept, and a ".RitualFont" ending is removed from
-                ' it. Example: "C:\game\main\fonts\facfont-20.RitualFont" gives "facfont-20".
+                ' Only the last path segment is kept, split at "\" or at the "/" of Mono's paths,
+                ' and a ".RitualFont" ending is removed from it. Example:
+                ' "C:\game\main\fonts\facfont-20.RitualFont" gives "facfont-20".
                 ' Replace is case-sensitive here, and files with other endings are added under
                 ' their full name.
-                Dim file() As String = foundFile.Split("\", 20, StringSplitOptions.RemoveEmptyEntries)
+                Dim file() As String = foundFile.Split("\/", 20, StringSplitOptions.RemoveEmptyEntries)
                 ex = file.GetUpperBound(0)
                 fn = Replace(file(ex), ".RitualFont", "")
                 TextEdit.ComboBox1.Items.Add(fn)

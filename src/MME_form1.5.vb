@@ -89,7 +89,7 @@ Partial Public Class MME_form1
         MenuBack.BackColor = Color.FromArgb(Convert.ToInt32(NumericUpDown12.Value * 255), MenuBack.BackColor.R, MenuBack.BackColor.G, MenuBack.BackColor.B)
     End Sub
 
-    Sub Form1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Sub Form1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' Nudging works only while key_allow is set. In that state, e.Handled is set for every
         ' key, not just arrows and Delete.
         If key_allow Then
@@ -131,6 +131,32 @@ Partial Public Class MME_form1
             End If
             e.Handled = True
         End If
+    End Sub
+
+    ' The keys move and delete items only while the pointer is over the canvas or the list, so
+    ' that typing in a field is never taken as a move or a delete.
+    Private Sub key_allowed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuPicPanel.MouseEnter, MenuBack.MouseEnter, Panel1.MouseEnter, ListView1.MouseEnter
+        key_allow = True
+    End Sub
+
+    Private Sub key_notallowed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuPicPanel.MouseLeave, MenuBack.MouseLeave, Panel1.MouseLeave, ListView1.MouseLeave, _
+        Button1.MouseEnter, Button1.MouseLeave, Button2.MouseEnter, Button2.MouseLeave, CheckBox1.MouseEnter, CheckBox1.MouseLeave, CheckBox2.MouseEnter, CheckBox2.MouseLeave, _
+        Cmd_tb.MouseEnter, Cmd_tb.MouseLeave, Gfont_cb.MouseEnter, Gfont_cb.MouseLeave, ItemPanel.MouseEnter, ItemPanel.MouseLeave, _
+        Label1.MouseEnter, Label1.MouseLeave, Label2.MouseEnter, Label2.MouseLeave, Label3.MouseEnter, Label3.MouseLeave, Label4.MouseEnter, Label4.MouseLeave, _
+        Label5.MouseEnter, Label5.MouseLeave, Label6.MouseEnter, Label6.MouseLeave, Label7.MouseEnter, Label7.MouseLeave, Label9.MouseEnter, Label9.MouseLeave, _
+        Label10.MouseEnter, Label10.MouseLeave, Label12.MouseEnter, Label12.MouseLeave, Label13.MouseEnter, Label13.MouseLeave, Label14.MouseEnter, Label14.MouseLeave, _
+        Label15.MouseEnter, Label15.MouseLeave, Label16.MouseEnter, Label16.MouseLeave, Label17.MouseEnter, Label17.MouseLeave, Label18.MouseEnter, Label18.MouseLeave, _
+        Label19.MouseEnter, Label19.MouseLeave, Label20.MouseEnter, Label20.MouseLeave, Label21.MouseEnter, Label21.MouseLeave, Label22.MouseEnter, Label22.MouseLeave, _
+        Label23.MouseEnter, Label23.MouseLeave, Label24.MouseEnter, Label24.MouseLeave, Label25.MouseEnter, Label25.MouseLeave, Label26.MouseEnter, Label26.MouseLeave, _
+        Label27.MouseEnter, Label27.MouseLeave, Label28.MouseEnter, Label28.MouseLeave, Label29.MouseEnter, Label29.MouseLeave, Label30.MouseEnter, Label30.MouseLeave, _
+        Label31.MouseEnter, Label31.MouseLeave, Label32.MouseEnter, Label32.MouseLeave, Label33.MouseEnter, Label33.MouseLeave, _
+        LabelBorder_cb.MouseEnter, LabelBorder_cb.MouseLeave, MenuAlign_cb.MouseEnter, MenuAlign_cb.MouseLeave, MenuBorder_cb.MouseEnter, MenuBorder_cb.MouseLeave, _
+        MenuInfoPanel.MouseEnter, MenuInfoPanel.MouseLeave, MenuName_tb.MouseEnter, MenuName_tb.MouseLeave, MenuStrip1.MouseEnter, MenuStrip1.MouseLeave, _
+        RichTextBox2.MouseEnter, RichTextBox2.MouseLeave, TextAlign_cb.MouseEnter, TextAlign_cb.MouseLeave, Title_tb.MouseEnter, Title_tb.MouseLeave, _
+        bgcolor_label.MouseEnter, bgcolor_label.MouseLeave, class_cb.MouseEnter, class_cb.MouseLeave, cvar_tb.MouseEnter, cvar_tb.MouseLeave, _
+        direction_cb.MouseEnter, direction_cb.MouseLeave, fgcolor_label.MouseEnter, fgcolor_label.MouseLeave, label_textbox.MouseEnter, label_textbox.MouseLeave, _
+        name_tb.MouseEnter, name_tb.MouseLeave
+        key_allow = False
     End Sub
 
     Private Sub DeleteItemToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteItemToolStripMenuItem.Click
@@ -178,7 +204,7 @@ Partial Public Class MME_form1
             ' Makes the path relative to basepath and uses forward slashes. For example, basepath
             ' "C:\g\main" and file "C:\g\main\textures\m\bg.tga" give: shader  "textures/m/bg.tga"
             ' (with a trailing space).
-            linetxt = Replace(linetxt, basepath & "\", "")
+            linetxt = Replace(linetxt, basepath & IO.Path.DirectorySeparatorChar, "")
             linetxt = "shader  """ & Replace(linetxt, "\", "/") & """ "
 
             ' Every line that starts with "shader" is replaced. If no line does, the new line is
@@ -411,9 +437,9 @@ Partial Public Class MME_form1
     End Sub
 
     Private Sub label_font()
-        ' GetValue returns Nothing only when the font's registry key is absent, so an unknown name
-        ' leaves the label unchanged.
-        Dim fname As String = CType(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Mohaa Menu Editor\Fonts\" & Gfont_cb.Text, "fontfamily", ""), String)
+        ' GetValue returns Nothing when the font has no mapping (Mono gives the default for an
+        ' absent key, Windows Nothing), so an unknown name leaves the label unchanged.
+        Dim fname As String = CType(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Mohaa Menu Editor\Fonts\" & Gfont_cb.Text, "fontfamily", Nothing), String)
         If fname Is Nothing Then
             Exit Sub
         End If

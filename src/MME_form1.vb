@@ -129,10 +129,10 @@ Partial Class MME_form1
     Private init_panel1_size As System.Drawing.Size
     Private Ofilename As String
     ''' <summary>
-    ''' sel_items starts as Nothing, not as an empty array, so reading its Length or indexing it
-    ''' before the first assignment throws NullReferenceException.
+    ''' sel_items starts with its one empty slot, the state that selecting the menu row leaves,
+    ''' which add_selected treats as "nothing selected".
     ''' </summary>
-    Private sel_items As System.Windows.Forms.Control()
+    Private sel_items(0) As System.Windows.Forms.Control
     Private ItemBackColor As System.Drawing.Color
     Private ItemForeColor As System.Drawing.Color
     Private ItemColorRandomBack As Boolean
