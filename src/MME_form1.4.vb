@@ -749,6 +749,8 @@ Partial Public Class MME_form1
         ' This value is used as an alpha from 0 to 1 for the menu background, and the RGB stays
         ' the same.
         MenuPicPanel.BackColor = Color.FromArgb(NumericUpDown7.Value * 255, MenuPicPanel.BackColor.R, MenuPicPanel.BackColor.G, MenuPicPanel.BackColor.B)
+        ' The menu picture is filled with this colour, so it is drawn again.
+        draw_background(True)
 
     End Sub
 

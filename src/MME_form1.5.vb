@@ -22,6 +22,7 @@ Partial Public Class MME_form1
                 ' which rounds to 128. FromArgb throws outside 0–255, so the value must stay
                 ' within 0–1. The button swatch keeps the opaque color.
                 MenuPicPanel.BackColor = Color.FromArgb(Convert.ToInt32(NumericUpDown7.Value * 255), a.Color.R, a.Color.G, a.Color.B)
+                draw_background(True)
             Else
                 Button2.BackColor = a.Color
                 ' Clears the background image so that the chosen color becomes visible.
@@ -375,31 +376,35 @@ Partial Public Class MME_form1
             Exit Sub
         End If
 
+        show_class_image(lastmenuitem)
+    End Sub
+
+    Private Sub show_class_image(ByVal menuitem As Menuitem)
         ' Indexes refer to the ListView image list. A class not listed here keeps its previous
         ' icon.
-        Select Case class_cb.Text
+        Select Case menuitem.Mclass
             Case "Label"
-                lastmenuitem.Mitem.ImageIndex = 1
+                menuitem.Mitem.ImageIndex = 1
             Case "Button"
-                lastmenuitem.Mitem.ImageIndex = 2
+                menuitem.Mitem.ImageIndex = 2
             Case "CheckBox"
-                lastmenuitem.Mitem.ImageIndex = 3
+                menuitem.Mitem.ImageIndex = 3
             Case "Field"
-                lastmenuitem.Mitem.ImageIndex = 4
+                menuitem.Mitem.ImageIndex = 4
             Case "List"
-                lastmenuitem.Mitem.ImageIndex = 5
+                menuitem.Mitem.ImageIndex = 5
             Case "ListBox"
-                lastmenuitem.Mitem.ImageIndex = 6
+                menuitem.Mitem.ImageIndex = 6
             Case "Slider"
-                lastmenuitem.Mitem.ImageIndex = 7
+                menuitem.Mitem.ImageIndex = 7
             Case "PulldownMenuContainer"
-                lastmenuitem.Mitem.ImageIndex = 8
+                menuitem.Mitem.ImageIndex = 8
             Case "FakkBindList"
-                lastmenuitem.Mitem.ImageIndex = 9
+                menuitem.Mitem.ImageIndex = 9
             Case "FakkLoadGameClass"
-                lastmenuitem.Mitem.ImageIndex = 10
+                menuitem.Mitem.ImageIndex = 10
             Case "LANGameClass"
-                lastmenuitem.Mitem.ImageIndex = 11
+                menuitem.Mitem.ImageIndex = 11
         End Select
     End Sub
 
@@ -412,6 +417,25 @@ Partial Public Class MME_form1
         ' while loading.
         lastmenuitem.Mgfont = Gfont_cb.Text
         SaveMenuItems()
+    End Sub
+
+    Private Sub TextAlign_cb_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextAlign_cb.SelectedIndexChanged
+        If lastlabel Is Nothing Then
+            Exit Sub
+        End If
+
+        lastmenuitem.MtextAlign = TextAlign_cb.Text
+        SaveMenuItems()
+
+        Select Case TextAlign_cb.Text
+            Case "left"
+                lastlabel.TextAlign = ContentAlignment.MiddleLeft
+            Case "right"
+                lastlabel.TextAlign = ContentAlignment.MiddleRight
+            Case "centerx"
+                lastlabel.TextAlign = ContentAlignment.MiddleCenter
+        End Select
+        draw_background(True)
     End Sub
 
     Private Sub ComboBox5_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuBorder_cb.SelectedIndexChanged
@@ -428,6 +452,15 @@ Partial Public Class MME_form1
 
     Private Sub FontsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FontsToolStripMenuItem.Click
         TextEdit.ShowDialog()
+    End Sub
+
+    Private Sub PreferencesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreferencesToolStripMenuItem.Click
+        If Preferences.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+        ' The item colours are read again by new_label for each new item.
+        control_ck = Preferences.CheckBox1.Checked
+        basepath = Preferences.TextBox1.Text
+        renderscale = Preferences.NumericUpDown1.Value
+        check_ctrl()
     End Sub
 
     Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Gfont_cb.SelectedIndexChanged
@@ -482,5 +515,350 @@ Partial Public Class MME_form1
             draw_background(True)
         Next
     End Sub
+
+#Region " item commands"
+
+    Private Sub ToolStripMenuItem4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
+        ' The new item is clamped, outlined and drawn as the canvas does after drawing one.
+        new_label()
+        check_ctrl()
+        hilight_cntrl()
+        draw_background(True)
+    End Sub
+
+    Private Sub Clone_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Clone.Click, CtxClone.Click
+        If sel_items(0) Is Nothing Then Exit Sub
+        Dim copies As New List(Of System.Windows.Forms.Control)
+        ' new_label replaces sel_items with each copy; the loop goes on over the old array.
+        For Each piece As System.Windows.Forms.Label In sel_items
+            Dim mentry As Menuitem = CType(piece.Tag, Menuitem)
+            Dim copy As System.Windows.Forms.Label = new_label(piece.Left, piece.Top, piece.Width, piece.Height)
+            Dim centry As Menuitem = CType(copy.Tag, Menuitem)
+            copy.BackColor = piece.BackColor
+            copy.ForeColor = piece.ForeColor
+            copy.BackgroundImage = piece.BackgroundImage
+            copy.Font = piece.Font
+            centry.Mfont = mentry.Mfont
+            centry.Mclass = mentry.Mclass
+            centry.Mname = mentry.Mname
+            centry.Mtitle = mentry.Mtitle
+            centry.MtextAlign = mentry.MtextAlign
+            centry.Mgfont = mentry.Mgfont
+            centry.Mcmd = mentry.Mcmd
+            centry.Mcvar = mentry.Mcvar
+            centry.Mborder = mentry.Mborder
+            centry.Mboxtext = mentry.Mboxtext
+            ' The item panel's handlers put the values on the label and its list row.
+            ItemPanel_update(copy)
+            copies.Add(copy)
+        Next
+        sel_items = copies.ToArray
+        hilight_cntrl()
+        draw_background(True)
+    End Sub
+
+    Private Sub ItemLock_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemLock.Click
+        If sel_items(0) Is Nothing Then Exit Sub
+        For Each piece As System.Windows.Forms.Label In sel_items
+            Dim mentry As Menuitem = CType(piece.Tag, Menuitem)
+            mentry.Mlocked = True
+            mentry.Mitem.ImageIndex = 12
+        Next
+    End Sub
+
+    Private Sub UnlockItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UnlockItem.Click
+        If sel_items(0) Is Nothing Then Exit Sub
+        For Each piece As System.Windows.Forms.Label In sel_items
+            unlock_item(CType(piece.Tag, Menuitem))
+        Next
+    End Sub
+
+    Private Sub ulockall_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ulockall.Click
+        For n As Integer = 1 To ListView1.Items.Count - 1
+            unlock_item(CType(CType(ListView1.Items(n).Tag, Label).Tag, Menuitem))
+        Next
+    End Sub
+
+    Private Sub unlock_item(ByVal mentry As Menuitem)
+        mentry.Mlocked = False
+        ' A class that show_class_image does not list gets new_label's icon back, not the lock.
+        mentry.Mitem.ImageIndex = 1
+        show_class_image(mentry)
+    End Sub
+
+    Private Sub MenuWidth_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MenuWidth.KeyUp, MenuHeight.KeyUp, NumericUpDown7.KeyUp, NumericUpDown10.KeyUp, NumericUpDown11.KeyUp, NumericUpDown12.KeyUp
+        ' On Enter the typed value takes effect at once: the menu's size, then both alphas.
+        If e.KeyCode = Windows.Forms.Keys.Enter Then
+            MenuWidth_ValueChanged(sender, e)
+            NumericUpDown7_ValueChanged(sender, e)
+            NumericUpDown12_ValueChanged(sender, e)
+            draw_background(True)
+        End If
+    End Sub
+
+    Private Sub RenderToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RenderToolStripMenuItem.Click
+        ' The menu picture holds no outlines; it is shown scaled by renderscale.
+        draw_background(False)
+        Dim preview As New Form
+        Dim picsize As New Size(MenuPicPanel.Width * renderscale, MenuPicPanel.Height * renderscale)
+        preview.Text = "Preview"
+        preview.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedSingle
+        preview.MaximizeBox = False
+        preview.ClientSize = picsize
+        preview.BackgroundImage = New Bitmap(MenuPicPanel.BackgroundImage, picsize)
+        preview.BackgroundImageLayout = ImageLayout.None
+        preview.Show(Me)
+    End Sub
+
+#End Region
+
+#Region " urc menu files"
+
+    Private Sub NewMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewMenuItem.Click
+        clear_menu()
+        ' The menu fields go back to the values the window starts with.
+        MenuName_tb.Text = "NewMenuName"
+        direction_cb.Text = "NONE"
+        MenuAlign_cb.Text = "centerx centery"
+        MenuBorder_cb.Text = "NONE"
+        MenuWidth.Value = 320
+        MenuHeight.Value = 240
+        CheckBox2.Checked = False
+        CheckBox1.Checked = True
+        Button1.BackColor = Color.LightGray
+        MenuPicPanel.BackColor = Color.LightGray
+        NumericUpDown7.Value = 1
+        Button2.BackColor = Color.LightGray
+        MenuBack.BackColor = Color.FromArgb(0, Color.LightGray)
+        NumericUpDown12.Value = 0
+        NumericUpDown10.Value = 0
+        NumericUpDown11.Value = 0
+        RichTextBox2.Text = ""
+        Ofilename = Nothing
+        draw_background(True)
+    End Sub
+
+    Private Sub OpenToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem1.Click
+        Dim open_dialog As New OpenFileDialog
+        open_dialog.Filter = "menu files (*.urc)|*.urc"
+        open_dialog.InitialDirectory = basepath & "\ui"
+        If open_dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+            open_menu(open_dialog.FileName)
+        End If
+        open_dialog.Dispose()
+    End Sub
+
+    Private Sub SaveToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem1.Click
+        If Ofilename Is Nothing Then
+            SaveAsMenuItem_Click(sender, e)
+        Else
+            save_menu(Ofilename)
+        End If
+    End Sub
+
+    Private Sub SaveAsMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveAsMenuItem.Click
+        Dim save_dialog As New SaveFileDialog
+        save_dialog.Filter = "menu files (*.urc)|*.urc"
+        save_dialog.InitialDirectory = basepath & "\ui"
+        If save_dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+            save_menu(save_dialog.FileName)
+        End If
+        save_dialog.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Removes every item with its list row, locked ones too, and selects the menu row.
+    ''' </summary>
+    Private Sub clear_menu()
+        For n As Integer = ListView1.Items.Count - 1 To 1 Step -1
+            CType(ListView1.Items(n).Tag, Label).Dispose()
+            ListView1.Items.RemoveAt(n)
+        Next
+        ItemPanel_update(ListView1.Items(0))
+    End Sub
+
+    ''' <summary>
+    ''' Replaces the menu with the one in a .urc file: the menu part, then a resource block for each
+    ''' item, back to front. Keywords are read in any order and case; a line that is not known is
+    ''' kept in the menu's text or in the item's text.
+    ''' </summary>
+    Friend Sub open_menu(ByVal fileName As String)
+        Dim mclass As String = Nothing
+        Dim piece As System.Windows.Forms.Label = Nothing
+        Dim mentry As Menuitem = Nothing
+        Dim menutext As New System.Text.StringBuilder
+
+        loading = True
+        checkask = False
+        clear_menu()
+        For Each line As String In IO.File.ReadAllLines(fileName)
+            line = line.Trim
+            Dim words As String() = urc_words(line)
+            If words.Length = 0 Then Continue For
+            Dim key As String = words(0).ToLower
+            If piece IsNot Nothing Then
+                ' Inside a resource block, between { and }.
+                Select Case key
+                    Case "}"
+                        ' The item panel's handlers put the values on the label and its list row.
+                        ItemPanel_update(piece)
+                        piece = Nothing
+                    Case "name"
+                        mentry.Mname = words(1)
+                    Case "title"
+                        mentry.Mtitle = words(1)
+                    Case "rect"
+                        piece.SetBounds(Val(words(1)), Val(words(2)), Val(words(3)), Val(words(4)))
+                    Case "fgcolor"
+                        piece.ForeColor = read_color(words)
+                    Case "bgcolor"
+                        piece.BackColor = read_color(words)
+                    Case "borderstyle"
+                        mentry.Mborder = words(1)
+                    Case "font"
+                        mentry.Mgfont = words(1)
+                    Case "textalign"
+                        mentry.MtextAlign = words(1)
+                    Case "stuffcommand"
+                        mentry.Mcmd = words(1)
+                    Case "linkcvar"
+                        mentry.Mcvar = words(1)
+                    Case Else
+                        If key = "shader" AndAlso IO.File.Exists(IO.Path.Combine(basepath, words(1))) Then
+                            Dim bmp As Bitmap = DevIL.DevIL.LoadBitmap(IO.Path.Combine(basepath, words(1)))
+                            ' Flipped as Select Image does.
+                            If words(1).EndsWith(".tga") Then
+                                bmp.RotateFlip(RotateFlipType.Rotate180FlipX)
+                            End If
+                            piece.BackgroundImage = bmp
+                        End If
+                        mentry.Mboxtext &= line & vbCrLf
+                End Select
+            ElseIf mclass IsNot Nothing Then
+                ' Between resource and {: the item's class.
+                If key = "{" Then
+                    piece = new_label()
+                    mentry = CType(piece.Tag, Menuitem)
+                    mentry.Mclass = mclass
+                    mclass = Nothing
+                Else
+                    mclass = words(0)
+                End If
+            Else
+                Dim color As Color
+                Select Case key
+                    Case "resource"
+                        mclass = ""
+                    Case "menu"
+                        MenuName_tb.Text = words(1)
+                        MenuWidth.Value = Val(words(2))
+                        MenuHeight.Value = Val(words(3))
+                        direction_cb.Text = words(4)
+                        NumericUpDown10.Value = Val(words(5))
+                    Case "align"
+                        MenuAlign_cb.Text = line.Substring(words(0).Length).Trim
+                    Case "fadein"
+                        NumericUpDown11.Value = Val(words(1))
+                    Case "bgcolor"
+                        color = read_color(words)
+                        Button1.BackColor = Color.FromArgb(255, color)
+                        MenuPicPanel.BackColor = color
+                        NumericUpDown7.Value = Val(words(4))
+                    Case "bgfill"
+                        color = read_color(words)
+                        Button2.BackColor = Color.FromArgb(255, color)
+                        MenuBack.BackColor = color
+                        NumericUpDown12.Value = Val(words(4))
+                    Case "borderstyle"
+                        MenuBorder_cb.Text = words(1)
+                    Case "fullscreen"
+                        CheckBox2.Checked = (Val(words(1)) <> 0)
+                    Case "virtualres"
+                        CheckBox1.Checked = (Val(words(1)) <> 0)
+                    Case "end."
+                    Case Else
+                        menutext.AppendLine(line)
+                End Select
+            End If
+        Next
+        RichTextBox2.Text = menutext.ToString
+        Ofilename = fileName
+        ' Asks once whether to switch Force on menu off when items stick out of the menu.
+        check_ctrl()
+        loading = False
+        ItemPanel_update(ListView1.Items(0))
+        draw_background(True)
+    End Sub
+
+    ''' <summary>
+    ''' Writes the menu to a .urc file as open_menu reads it, and keeps its name for Save.
+    ''' </summary>
+    Friend Sub save_menu(ByVal fileName As String)
+        Dim inv As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
+        Dim urc As New System.Text.StringBuilder
+
+        urc.AppendLine(String.Format(inv, "menu ""{0}"" {1} {2} {3} {4}", MenuName_tb.Text, MenuWidth.Value, MenuHeight.Value, direction_cb.Text, NumericUpDown10.Value))
+        urc.AppendLine("align " & MenuAlign_cb.Text)
+        urc.AppendLine(String.Format(inv, "fadein {0}", NumericUpDown11.Value))
+        urc.AppendLine("bgcolor " & urc_color(MenuPicPanel.BackColor))
+        urc.AppendLine("bgfill " & urc_color(MenuBack.BackColor))
+        urc.AppendLine("borderstyle """ & MenuBorder_cb.Text & """")
+        urc.AppendLine("fullscreen " & If(CheckBox2.Checked, "1", "0"))
+        urc.AppendLine("virtualres " & If(CheckBox1.Checked, "1", "0"))
+        urc_lines(urc, RichTextBox2.Text)
+
+        For n As Integer = 1 To ListView1.Items.Count - 1
+            Dim piece As System.Windows.Forms.Label = CType(ListView1.Items(n).Tag, Label)
+            Dim mentry As Menuitem = CType(piece.Tag, Menuitem)
+            urc.AppendLine()
+            urc.AppendLine("resource")
+            urc.AppendLine(mentry.Mclass)
+            urc.AppendLine("{")
+            urc.AppendLine("name """ & mentry.Mname & """")
+            urc.AppendLine("title """ & mentry.Mtitle & """")
+            urc.AppendLine(String.Format(inv, "rect {0} {1} {2} {3}", piece.Left, piece.Top, piece.Width, piece.Height))
+            urc.AppendLine("fgcolor " & urc_color(piece.ForeColor))
+            urc.AppendLine("bgcolor " & urc_color(piece.BackColor))
+            urc.AppendLine("borderstyle """ & mentry.Mborder & """")
+            urc.AppendLine("font """ & mentry.Mgfont & """")
+            urc.AppendLine("textalign " & mentry.MtextAlign)
+            If mentry.Mcmd <> "" Then urc.AppendLine("stuffcommand """ & mentry.Mcmd & """")
+            If mentry.Mcvar <> "" Then urc.AppendLine("linkcvar """ & mentry.Mcvar & """")
+            urc_lines(urc, mentry.Mboxtext)
+            urc.AppendLine("}")
+        Next
+        urc.AppendLine("end.")
+
+        IO.File.WriteAllText(fileName, urc.ToString)
+        Ofilename = fileName
+    End Sub
+
+    ' Splits a .urc line into its words; a word in quotes may hold spaces and loses its quotes.
+    Private Function urc_words(ByVal line As String) As String()
+        Dim words As New List(Of String)
+        For Each word As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(line, """([^""]*)""|\S+")
+            words.Add(If(word.Groups(1).Success, word.Groups(1).Value, word.Value))
+        Next
+        Return words.ToArray
+    End Function
+
+    ' A colour as a .urc file has it: r g b a, each a fraction of 255 with two decimals.
+    Private Function urc_color(ByVal c As Color) As String
+        Return String.Format(Globalization.CultureInfo.InvariantCulture, "{0:0.00} {1:0.00} {2:0.00} {3:0.00}", c.R / 255, c.G / 255, c.B / 255, c.A / 255)
+    End Function
+
+    ' Reads the colour that follows the keyword in words.
+    Private Function read_color(ByVal words As String()) As Color
+        Return Color.FromArgb(CInt(Val(words(4)) * 255), CInt(Val(words(1)) * 255), CInt(Val(words(2)) * 255), CInt(Val(words(3)) * 255))
+    End Function
+
+    ' Adds the lines of a menu's or an item's text, leaving the blank ones out.
+    Private Sub urc_lines(ByVal urc As System.Text.StringBuilder, ByVal text As String)
+        For Each line As String In Split(Replace(text, vbCr, ""), vbLf)
+            If Trim(line) <> "" Then urc.AppendLine(line)
+        Next
+    End Sub
+
+#End Region
 
 End Class
