@@ -263,7 +263,8 @@ Partial Public Class MME_form1
         End If
 
         ' ListView1 order mirrors the stacking order. An item can belong to only one ListView at a
-        ' time, so each item is removed before it is added to temp.
+        ' time, so each item is removed before it is added to temp. The loops go over copies of
+        ' the lists, since Mono's enumerators skip what is removed under them.
         Dim temp As New ListView
         ' The entry that is currently first stays first. The selected entry goes second, followed
         ' by the rest in their old order.
@@ -273,12 +274,12 @@ Partial Public Class MME_form1
         itm = lastmenuitem.Mitem
         ListView1.Items.Remove(itm)
         temp.Items.Add(itm)
-        For Each itm In ListView1.Items
+        For Each itm In ListView1.Items.Cast(Of ListViewItem).ToArray
             ListView1.Items.Remove(itm)
             temp.Items.Add(itm)
         Next
         ListView1.Items.Clear()
-        For Each itm In temp.Items
+        For Each itm In temp.Items.Cast(Of ListViewItem).ToArray
             temp.Items.Remove(itm)
             ListView1.Items.Add(itm)
         Next
@@ -298,7 +299,7 @@ Partial Public Class MME_form1
 
         ' All other entries keep their relative order, and the selected entry is appended last,
         ' matching BringToFront.
-        For Each listitm As ListViewItem In ListView1.Items
+        For Each listitm As ListViewItem In ListView1.Items.Cast(Of ListViewItem).ToArray
             If Not listitm.Equals(itm) Then
                 ListView1.Items.Remove(listitm)
                 temp.Items.Add(listitm)
@@ -308,7 +309,7 @@ Partial Public Class MME_form1
         temp.Items.Add(itm)
 
         ListView1.Items.Clear()
-        For Each itm In temp.Items
+        For Each itm In temp.Items.Cast(Of ListViewItem).ToArray
             temp.Items.Remove(itm)
             ListView1.Items.Add(itm)
         Next
