@@ -204,8 +204,9 @@ Partial Public Class MME_form1
             Dim linetxt As String = image_dialog.FileName.ToString
             ' Makes the path relative to basepath and uses forward slashes. For example, basepath
             ' "C:\g\main" and file "C:\g\main\textures\m\bg.tga" give: shader  "textures/m/bg.tga"
-            ' (with a trailing space).
-            linetxt = Replace(linetxt, basepath & IO.Path.DirectorySeparatorChar, "")
+            ' (with a trailing space). Both are compared with forward slashes, since Mono's paths
+            ' mix them with the backslashes of basepath & "\textures".
+            linetxt = Replace(Replace(linetxt, "\", "/"), Replace(basepath, "\", "/") & "/", "")
             linetxt = "shader  """ & Replace(linetxt, "\", "/") & """ "
 
             ' Every line that starts with "shader" is replaced. If no line does, the new line is

@@ -111,7 +111,7 @@ Public Class CanvasTests
             Dim item As Label = draw(form, 50, 40, 120, 90)
             form.label_textbox.Text = "hovershader x"
             For Each name As String In {"grad.tga", "grad.jpg"}
-                answer(Sub() form.SelectImageToolStripMenuItem.PerformClick(), Sub(dialog) pick(dialog, IO.Path.Combine(Game, "textures", name)))
+                answer(Sub() form.SelectImageToolStripMenuItem.PerformClick(), Sub(dialog) pick(dialog, name))
                 Dim image As Bitmap = item.BackgroundImage
                 Assert.True(image.GetPixel(0, 0).B > 200 AndAlso image.GetPixel(0, image.Height - 1).R > 200, name)
                 Assert.Equal({"hovershader x", "shader  ""textures/" & name & """ "}, entry(item).Mboxtext.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries))

@@ -29,7 +29,9 @@ Namespace DevIL
             Dim image As Integer = ilGenImage()
             ilBindImage(image)
             Try
-                If ilLoadImage(fileName) = 0 Then
+                ' A path with Windows' backslashes, as Mono's file dialog gives for a folder named
+                ' that way, reaches libIL with this system's separator.
+                If ilLoadImage(fileName.Replace("\"c, IO.Path.DirectorySeparatorChar)) = 0 Then
                     Throw New IO.FileLoadException("DevIL could not load the image.", fileName)
                 End If
                 Dim width As Integer = ilGetInteger(IL_IMAGE_WIDTH)
