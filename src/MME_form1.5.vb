@@ -160,6 +160,17 @@ Partial Public Class MME_form1
         key_allow = False
     End Sub
 
+    ' Mono takes Alt with an arrow key for moving the focus before the form's KeyDown sees it, so
+    ' the sizing keys are handed to Form1_KeyPress here.
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+        Dim arrow As Keys = keyData And Keys.KeyCode
+        If key_allow AndAlso (keyData And Keys.Modifiers) = Keys.Alt AndAlso arrow >= Keys.Left AndAlso arrow <= Keys.Down Then
+            Form1_KeyPress(Me, New KeyEventArgs(keyData))
+            Return True
+        End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
+
     Private Sub DeleteItemToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteItemToolStripMenuItem.Click
         DeleteMenuItem()
         draw_background(True)
