@@ -83,7 +83,7 @@ Module Editor
 
     ''' <summary>
     ''' Runs act, and hands each modal dialog that opens meanwhile to reply, which must close it.
-    ''' A dialog is handed on after a second, when Mono's file dialogs have read their folder.
+    ''' A dialog is handed on after two seconds, when Mono's file dialogs have read their folder.
     ''' Returns how many dialogs opened.
     ''' </summary>
     Public Function answer(ByVal act As Action, ByVal reply As Action(Of Form)) As Integer
@@ -93,7 +93,7 @@ Module Editor
                                    For Each dialog As Form In Application.OpenForms
                                        If dialog.Modal AndAlso dialog.Visible Then
                                            seen(dialog) = If(seen.ContainsKey(dialog), seen(dialog), 0) + 1
-                                           If seen(dialog) = 20 Then reply(dialog)
+                                           If seen(dialog) = 40 Then reply(dialog)
                                            Exit For
                                        End If
                                    Next
