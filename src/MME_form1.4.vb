@@ -579,6 +579,18 @@ Partial Public Class MME_form1
 
         renderscale = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Mohaa Menu Editor\", "renderscale", 1)
         load_fonts()
+        ' NumericUpDown7 drew the menu picture before the panel had its size and colour.
+        draw_background(False)
+
+        ' Mono's spin buttons raise no MouseUp on their field, as Windows' do, so the value is
+        ' applied from their own MouseClick.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            For Each field As NumericUpDown In {label_left, label_top, label_width, label_height}
+                AddHandler field.Controls(0).MouseClick, AddressOf NumericUpDown_mouseup
+            Next
+            AddHandler bg_alpha.Controls(0).MouseClick, AddressOf NumericUpDownAlpha_mouseup
+            AddHandler fg_alpha.Controls(0).MouseClick, AddressOf NumericUpDownAlpha_mouseup
+        End If
 
     End Sub
 

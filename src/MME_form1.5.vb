@@ -129,6 +129,7 @@ Partial Public Class MME_form1
 
             If e.KeyCode = Windows.Forms.Keys.Delete Then
                 DeleteMenuItem()
+                draw_background(True)
             End If
             e.Handled = True
         End If
@@ -715,6 +716,8 @@ Partial Public Class MME_form1
                     Case "}"
                         ' The item panel's handlers put the values on the label and its list row.
                         ItemPanel_update(piece)
+                        ' Gfont_cb applies no font while loading, so the mapped one is set here.
+                        label_font()
                         piece = Nothing
                     Case "name"
                         mentry.Mname = words(1)

@@ -8,6 +8,9 @@ Public Class CanvasTests
             Assert.Contains("verdana-12", form.Gfont_cb.Items.Cast(Of String))
             Assert.Contains("verdana-12", Fonts.ComboBox1.Items.Cast(Of String))
             Assert.DoesNotContain(form.Gfont_cb.Items.Cast(Of String), Function(name) name.Contains("fonts"))
+            ' The menu picture is the menu's colour alone.
+            Assert.Equal(form.MenuPicPanel.Size, form.MenuPicPanel.BackgroundImage.Size)
+            Assert.Equal(Color.LightGray.ToArgb, picture(form, 10, 10).ToArgb)
         End Using
     End Sub
 
@@ -51,6 +54,26 @@ Public Class CanvasTests
             Dim blend As Color = picture(form, 110, 50)
             Assert.InRange(CInt(blend.R), 105, 125)
             Assert.Equal(Color.LightGray.ToArgb, picture(form, 60, 50).ToArgb)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SpinButtons_ApplyTheFieldToTheItemAtOnce()
+        Using form As MME_form1 = start()
+            Dim item As Label = draw(form, 50, 40, 120, 90)
+            Dim spin As Control = form.label_width.Controls(0)
+            For n As Integer = 1 To 3
+                raise(spin, "MouseDown", mouse(spin.Width \ 2, 1))
+                raise(spin, "MouseUp", mouse(spin.Width \ 2, 1))
+                raise(spin, "MouseClick", mouse(spin.Width \ 2, 1))
+            Next
+            Assert.Equal(83, item.Width)
+            spin = form.bg_alpha.Controls(0)
+            raise(spin, "MouseDown", mouse(spin.Width \ 2, spin.Height - 2))
+            raise(spin, "MouseUp", mouse(spin.Width \ 2, spin.Height - 2))
+            raise(spin, "MouseClick", mouse(spin.Width \ 2, spin.Height - 2))
+            Assert.True(form.bg_alpha.Value < 1)
+            Assert.Equal(Convert.ToInt32(form.bg_alpha.Value * 255), CInt(item.BackColor.A))
         End Using
     End Sub
 
@@ -102,6 +125,7 @@ Public Class CanvasTests
             raise(form, "KeyDown", New KeyEventArgs(Keys.Delete))
             Assert.Equal(1, form.ListView1.Items.Count)
             Assert.True(item.IsDisposed)
+            Assert.Equal(Color.LightGray.ToArgb, picture(form, 60, 50).ToArgb)
         End Using
     End Sub
 

@@ -91,6 +91,23 @@ Public Class FileTests
     End Sub
 
     <Fact>
+    Public Sub Open_ShowsEachItemInTheWindowsFontOfItsGameFont()
+        Using form As MME_form1 = start()
+            Fonts.ComboBox1.SelectedItem = "facfont-20"
+            Fonts.map_font(New Font(FontFamily.GenericSerif, 20, FontStyle.Bold))
+            Dim urc As String = "menu ""m"" 640 480 NONE 0" & vbCrLf
+            For Each name As String In {"facfont-20", "verdana-12"}
+                urc &= "resource" & vbCrLf & "Label" & vbCrLf & "{" & vbCrLf & "rect 0 0 50 50" & vbCrLf & "font """ & name & """" & vbCrLf & "}" & vbCrLf
+            Next
+            form.open_menu(write_urc(urc & "end."))
+            Dim mapped As Font = item(form, 1).Font
+            Assert.Equal({FontFamily.GenericSerif.Name, 20.0F, FontStyle.Bold}, New Object() {mapped.FontFamily.Name, mapped.Size, mapped.Style})
+            Assert.Same(mapped, entry(item(form, 1)).Mfont)
+            Assert.Equal(12.0F, item(form, 2).Font.Size)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SaveAsThenOpen_GivesEveryValueBack()
         Using form As MME_form1 = start()
             form.control_ck = False
