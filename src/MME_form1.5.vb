@@ -602,11 +602,11 @@ Partial Public Class MME_form1
 
     Private Sub MenuWidth_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MenuWidth.KeyUp, MenuHeight.KeyUp, NumericUpDown7.KeyUp, NumericUpDown10.KeyUp, NumericUpDown11.KeyUp, NumericUpDown12.KeyUp
         ' On Enter the typed value takes effect at once: the menu's size, then both alphas.
+        ' NumericUpDown7_ValueChanged draws the menu picture again at the new size.
         If e.KeyCode = Windows.Forms.Keys.Enter Then
             MenuWidth_ValueChanged(sender, e)
             NumericUpDown7_ValueChanged(sender, e)
             NumericUpDown12_ValueChanged(sender, e)
-            draw_background(True)
         End If
     End Sub
 
