@@ -166,6 +166,7 @@ Partial Public Class MME_form1
     Private Sub DeleteMenuItem()
         Dim label As Label
         Dim menuitem As Menuitem
+        If sel_items(0) Is Nothing Then Exit Sub
         For Each label In sel_items
             menuitem = CType(label.Tag, Menuitem)
             ' Locked items are skipped, so they keep both their list row and their canvas label.

@@ -66,6 +66,7 @@ Partial Public Class MME_form1
                 If Menuitem.Mlocked Then Continue For
                 mypan.Width = mypan.Width + (e.X - mouseDownLocation.X)
                 mypan.Height = mypan.Height + (e.Y - mouseDownLocation.Y)
+                If mypan.Image IsNot Nothing Then mypan.Image.Dispose()
                 mypan.Image = Nothing
 
             Next
@@ -343,6 +344,7 @@ Partial Public Class MME_form1
             front = CType(mypan.Tag, MME_form1.Menuitem)
             ' All outlines and list selections are cleared first, so only the items in sel_items
             ' end up marked.
+            If mypan.Image IsNot Nothing Then mypan.Image.Dispose()
             mypan.Image = Nothing
             front.Mitem.Selected = False
 
@@ -375,6 +377,8 @@ Partial Public Class MME_form1
             pts(4) = New Point(1, 1)
 
             gr.DrawLines(pn, pts)
+            gr.Dispose()
+            pn.Dispose()
 
             mypan.Image = bm
             front.Mitem.Selected = True

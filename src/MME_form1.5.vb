@@ -94,7 +94,7 @@ Partial Public Class MME_form1
         ' Nudging works only while key_allow is set. In that state, e.Handled is set for every
         ' key, not just arrows and Delete.
         If key_allow Then
-            If e.KeyCode = Windows.Forms.Keys.Up Or e.KeyCode = Windows.Forms.Keys.Down Or e.KeyCode = Windows.Forms.Keys.Left Or e.KeyCode = Windows.Forms.Keys.Right Then
+            If (e.KeyCode = Windows.Forms.Keys.Up Or e.KeyCode = Windows.Forms.Keys.Down Or e.KeyCode = Windows.Forms.Keys.Left Or e.KeyCode = Windows.Forms.Keys.Right) AndAlso sel_items(0) IsNot Nothing Then
                 ' With Alt held, the arrows resize by one pixel: Up shrinks the height and Left
                 ' shrinks the width. Without Alt they move the item by one pixel.
                 If My.Computer.Keyboard.AltKeyDown Then 'resize labels
@@ -178,8 +178,8 @@ Partial Public Class MME_form1
     End Sub
 
     Private Sub SelectImageToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectImageToolStripMenuItem.Click 'background for label
-        ' Nothing happens when the menu has no items yet.
-        If MenuPicPanel.Controls.Count = 0 Then
+        ' Nothing happens when the menu has no items yet, or none is selected.
+        If MenuPicPanel.Controls.Count = 0 Or sel_items(0) Is Nothing Then
             Exit Sub
         End If
 
@@ -196,9 +196,9 @@ Partial Public Class MME_form1
         ' The same Bitmap instance is assigned to every selected label, so they all share one
         ' image object.
         Dim bmp As Bitmap = DevIL.DevIL.LoadBitmap(image_dialog.FileName)
-        ' Rotate180FlipX is the same as a vertical flip. It applies only to names ending in
-        ' lowercase ".tga".
-        If image_dialog.FileName.EndsWith(".tga") Then
+        ' Rotate180FlipX is the same as a vertical flip. It applies to names ending in ".tga", in
+        ' any case.
+        If image_dialog.FileName.EndsWith(".tga", StringComparison.OrdinalIgnoreCase) Then
             bmp.RotateFlip(RotateFlipType.Rotate180FlipX)
         End If
         Dim null_shader As Boolean
@@ -264,6 +264,7 @@ Partial Public Class MME_form1
     End Sub
 
     Private Sub showitems_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles showitems.Click
+        If sel_items(0) Is Nothing Then Exit Sub
         For Each piece As System.Windows.Forms.Label In sel_items
             piece.Visible = True
             draw_background(True)
@@ -743,7 +744,7 @@ Partial Public Class MME_form1
                         If key = "shader" AndAlso IO.File.Exists(IO.Path.Combine(basepath, words(1))) Then
                             Dim bmp As Bitmap = DevIL.DevIL.LoadBitmap(IO.Path.Combine(basepath, words(1)))
                             ' Flipped as Select Image does.
-                            If words(1).EndsWith(".tga") Then
+                            If words(1).EndsWith(".tga", StringComparison.OrdinalIgnoreCase) Then
                                 bmp.RotateFlip(RotateFlipType.Rotate180FlipX)
                             End If
                             piece.BackgroundImage = bmp

@@ -109,11 +109,14 @@ Public Class CanvasTests
     Public Sub Keys_MoveAndDeleteItemsOnlyWhileThePointerIsOverTheCanvas()
         Using form As MME_form1 = start()
             Dim item As Label = draw(form, 50, 40, 120, 90)
+            Dim outline As Image = item.Image
             raise(form.MenuPicPanel, "MouseEnter", EventArgs.Empty)
             raise(form, "KeyDown", New KeyEventArgs(Keys.Right))
             raise(form, "KeyDown", New KeyEventArgs(Keys.Down))
             Assert.Equal(New Point(41, 31), item.Location)
             Assert.Equal(41, form.label_left.Value)
+            ' The outline drawn again for each step replaces the old one, which is let go.
+            Assert.Throws(Of ArgumentException)(Function() outline.Width)
 
             raise(form.name_tb, "MouseEnter", EventArgs.Empty)
             raise(form, "KeyDown", New KeyEventArgs(Keys.Right))
@@ -126,6 +129,11 @@ Public Class CanvasTests
             Assert.Equal(1, form.ListView1.Items.Count)
             Assert.True(item.IsDisposed)
             Assert.Equal(Color.LightGray.ToArgb, picture(form, 60, 50).ToArgb)
+
+            ' With nothing selected, the keys do nothing.
+            raise(form, "KeyDown", New KeyEventArgs(Keys.Delete))
+            raise(form, "KeyDown", New KeyEventArgs(Keys.Right))
+            Assert.Equal(1, form.ListView1.Items.Count)
         End Using
     End Sub
 
@@ -133,6 +141,12 @@ Public Class CanvasTests
     Public Sub SelectImage_ShowsTgaAndJpgUprightAndWritesTheShader()
         Using form As MME_form1 = start()
             Dim item As Label = draw(form, 50, 40, 120, 90)
+            draw(form, 150, 150, 180, 180)
+            form.DeleteItemToolStripMenuItem.PerformClick()
+            ' With nothing selected, no file is asked for.
+            Assert.Equal(0, answer(Sub() form.SelectImageToolStripMenuItem.PerformClick(), Sub(dialog) pick(dialog, "grad.tga")))
+            raise(item, "MouseDown", mouse(5, 5))
+            raise(item, "MouseUp", mouse(5, 5))
             form.label_textbox.Text = "hovershader x"
             For Each name As String In {"grad.tga", "grad.jpg"}
                 answer(Sub() form.SelectImageToolStripMenuItem.PerformClick(), Sub(dialog) pick(dialog, name))
@@ -149,6 +163,8 @@ Public Class CanvasTests
     <Fact>
     Public Sub HideAndShow_HideTheSelectionAndShowItOrAllAgain()
         Using form As MME_form1 = start()
+            ' With nothing selected, Show does nothing.
+            form.showitems.PerformClick()
             Dim first As Label = draw(form, 20, 20, 60, 60)
             Dim second As Label = draw(form, 100, 100, 150, 150)
             form.ToolStripMenuItem1.PerformClick()
@@ -184,6 +200,9 @@ Public Class CanvasTests
             draw(form, 100, 100, 150, 150)
             form.DeleteItemToolStripMenuItem.PerformClick()
             Assert.Equal(2, form.ListView1.Items.Count)
+            ' Nothing is selected now, so Delete does nothing.
+            form.DeleteItemToolStripMenuItem.PerformClick()
+            Assert.False(first.IsDisposed)
             raise(first, "MouseDown", mouse(5, 5))
             raise(first, "MouseUp", mouse(5, 5))
             form.DeleteItemToolStripMenuItem.PerformClick()
