@@ -404,17 +404,22 @@ Partial Public Class MME_form1
             Dim mypan As System.Windows.Forms.Label = ListView1.Items(n).Tag
             If Not mypan.Visible Then Continue For
             Dim rect As New Rectangle(mypan.Location, mypan.Size)
-            gr.FillRectangle(New SolidBrush(mypan.BackColor), rect)
+            Dim back As New SolidBrush(mypan.BackColor)
+            gr.FillRectangle(back, rect)
+            back.Dispose()
             If mypan.BackgroundImage IsNot Nothing Then gr.DrawImage(mypan.BackgroundImage, rect)
             ' ContentAlignment holds one bit a place: 1, 16 and 256 are the left column, 2, 32 and
             ' 512 the centre; below 16 is the top row and from 256 the bottom row.
             Dim align As Integer = mypan.TextAlign
             format.Alignment = If((align And &H111) <> 0, StringAlignment.Near, If((align And &H222) <> 0, StringAlignment.Center, StringAlignment.Far))
             format.LineAlignment = If(align < 16, StringAlignment.Near, If(align < 256, StringAlignment.Center, StringAlignment.Far))
-            gr.DrawString(mypan.Text, mypan.Font, New SolidBrush(mypan.ForeColor), rect, format)
+            Dim fore As New SolidBrush(mypan.ForeColor)
+            gr.DrawString(mypan.Text, mypan.Font, fore, rect, format)
+            fore.Dispose()
 
         Next
         gr.Dispose()
+        format.Dispose()
 
         MenuPicPanel.BackgroundImage = bm
         If old IsNot Nothing Then old.Dispose()
