@@ -147,7 +147,7 @@ Partial Public Class MME_form1
 
     End Sub
 
-    Private Sub mycntls_mousemove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub mycntrls_mousemove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
 
         Dim mypan As System.Windows.Forms.Label
         Dim Menuitem As MME_form1.Menuitem
@@ -256,7 +256,7 @@ Partial Public Class MME_form1
         tooltip1.SetToolTip(mycntrl, "default")
 
         AddHandler mycntrl.MouseDown, AddressOf mycntrls_mousedown
-        AddHandler mycntrl.MouseMove, AddressOf mycntls_mousemove
+        AddHandler mycntrl.MouseMove, AddressOf mycntrls_mousemove
         AddHandler mycntrl.MouseUp, AddressOf mycntrls_mouseup
         AddHandler mycntrl.MouseEnter, AddressOf key_allowed
         AddHandler mycntrl.MouseLeave, AddressOf key_notallowed
@@ -335,18 +335,18 @@ Partial Public Class MME_form1
 
     Private Sub hilight_cntrl()
 
-        Dim front As MME_form1.Menuitem
+        Dim mentry As MME_form1.Menuitem
 
         ' Every control on MenuPicPanel must be a Label whose Tag is a Menuitem, because the loop
         ' casts without checking.
         For Each mypan As System.Windows.Forms.Label In MenuPicPanel.Controls
 
-            front = CType(mypan.Tag, MME_form1.Menuitem)
+            mentry = CType(mypan.Tag, MME_form1.Menuitem)
             ' All outlines and list selections are cleared first, so only the items in sel_items
             ' end up marked.
             If mypan.Image IsNot Nothing Then mypan.Image.Dispose()
             mypan.Image = Nothing
-            front.Mitem.Selected = False
+            mentry.Mitem.Selected = False
 
         Next
 
@@ -354,7 +354,7 @@ Partial Public Class MME_form1
 
         For Each mypan As System.Windows.Forms.Label In sel_items
 
-            front = CType(mypan.Tag, MME_form1.Menuitem)
+            mentry = CType(mypan.Tag, MME_form1.Menuitem)
             Dim bm As System.Drawing.Bitmap
             Dim gr As System.Drawing.Graphics
 
@@ -381,7 +381,7 @@ Partial Public Class MME_form1
             pn.Dispose()
 
             mypan.Image = bm
-            front.Mitem.Selected = True
+            mentry.Mitem.Selected = True
 
         Next
 
@@ -520,7 +520,7 @@ Partial Public Class MME_form1
 
     End Sub
 
-    Private Sub NumericUpDown1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles bg_alpha.KeyUp, _
+    Private Sub NumericUpDownAlpha_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles bg_alpha.KeyUp, _
                                                                                                                        fg_alpha.KeyUp
         If lastlabel Is Nothing Then Return
 

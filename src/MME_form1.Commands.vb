@@ -8,31 +8,31 @@ Partial Public Class MME_form1
     Inherits System.Windows.Forms.Form
 
     Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click, Button2.Click
-        Dim a As New ColorDialog 'get background color
+        Dim newcolor As New ColorDialog 'get background color
         If sender.Equals(Button1) Then 'set colors to current
-            a.Color = MenuPicPanel.BackColor
+            newcolor.Color = MenuPicPanel.BackColor
         Else
-            a.Color = MenuBack.BackColor
+            newcolor.Color = MenuBack.BackColor
         End If
 
-        If a.ShowDialog = Windows.Forms.DialogResult.OK Then
+        If newcolor.ShowDialog = Windows.Forms.DialogResult.OK Then
             If sender.name = "Button1" Then 'menu colorr
-                Button1.BackColor = a.Color
+                Button1.BackColor = newcolor.Color
                 ' Alpha comes from the 0–1 transparency value, for example 0.5 * 255 = 127.5,
                 ' which rounds to 128. FromArgb throws outside 0–255, so the value must stay
                 ' within 0–1. The button swatch keeps the opaque color.
-                MenuPicPanel.BackColor = Color.FromArgb(Convert.ToInt32(NumericUpDown7.Value * 255), a.Color.R, a.Color.G, a.Color.B)
+                MenuPicPanel.BackColor = Color.FromArgb(Convert.ToInt32(NumericUpDown7.Value * 255), newcolor.Color.R, newcolor.Color.G, newcolor.Color.B)
                 draw_background(True)
             Else
-                Button2.BackColor = a.Color
+                Button2.BackColor = newcolor.Color
                 ' Clears the background image so that the chosen color becomes visible.
                 MenuBack.BackgroundImage = Nothing
-                MenuBack.BackColor = Color.FromArgb(Convert.ToInt32(NumericUpDown12.Value * 255), a.Color.R, a.Color.G, a.Color.B)
+                MenuBack.BackColor = Color.FromArgb(Convert.ToInt32(NumericUpDown12.Value * 255), newcolor.Color.R, newcolor.Color.G, newcolor.Color.B)
             End If
         End If
     End Sub
 
-    Private Sub NumericUpDown3_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles label_left.KeyUp, label_top.KeyUp, label_width.KeyUp, label_height.KeyUp 'size/pos
+    Private Sub NumericUpDown_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles label_left.KeyUp, label_top.KeyUp, label_width.KeyUp, label_height.KeyUp 'size/pos
         ' All four fields are applied together, and only when Enter is pressed.
         If e.KeyCode = Windows.Forms.Keys.Enter Then
             lastlabel.Left = Convert.ToInt32(label_left.Value)
@@ -45,7 +45,7 @@ Partial Public Class MME_form1
         End If
     End Sub
 
-    Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuAlign_cb.SelectedIndexChanged 'move the menupic to the correct location based on alignment
+    Private Sub MenuAlign_cb_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuAlign_cb.SelectedIndexChanged 'move the menupic to the correct location based on alignment
         menu_align()
     End Sub
 
@@ -90,7 +90,7 @@ Partial Public Class MME_form1
         MenuBack.BackColor = Color.FromArgb(Convert.ToInt32(NumericUpDown12.Value * 255), MenuBack.BackColor.R, MenuBack.BackColor.G, MenuBack.BackColor.B)
     End Sub
 
-    Sub Form1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Sub Form1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' Nudging works only while key_allow is set. In that state, e.Handled is set for every
         ' key, not just arrows and Delete.
         If key_allow Then
@@ -162,11 +162,11 @@ Partial Public Class MME_form1
     End Sub
 
     ' Mono takes Alt with an arrow key for moving the focus before the form's KeyDown sees it, so
-    ' the sizing keys are handed to Form1_KeyPress here.
+    ' the sizing keys are handed to Form1_KeyDown here.
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
         Dim arrow As Keys = keyData And Keys.KeyCode
         If key_allow AndAlso (keyData And Keys.Modifiers) = Keys.Alt AndAlso arrow >= Keys.Left AndAlso arrow <= Keys.Down Then
-            Form1_KeyPress(Me, New KeyEventArgs(keyData))
+            Form1_KeyDown(Me, New KeyEventArgs(keyData))
             Return True
         End If
         Return MyBase.ProcessCmdKey(msg, keyData)
@@ -333,13 +333,13 @@ Partial Public Class MME_form1
         draw_background(True)
     End Sub
 
-    Private Sub TextBox5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles label_textbox.TextChanged
+    Private Sub label_textbox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles label_textbox.TextChanged
         ' Every keystroke stores and saves the item text.
         lastmenuitem.Mboxtext = label_textbox.Text
         SaveMenuItems()
     End Sub
 
-    Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_tb.TextChanged
+    Private Sub Cmd_tb_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_tb.TextChanged
         If lastlabel Is Nothing Then
             Exit Sub
         End If
@@ -348,7 +348,7 @@ Partial Public Class MME_form1
         SaveMenuItems()
     End Sub
 
-    Private Sub TextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cvar_tb.TextChanged
+    Private Sub cvar_tb_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cvar_tb.TextChanged
         If lastlabel Is Nothing Then
             Exit Sub
         End If
@@ -357,7 +357,7 @@ Partial Public Class MME_form1
         SaveMenuItems()
     End Sub
 
-    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelBorder_cb.SelectedIndexChanged
+    Private Sub LabelBorder_cb_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelBorder_cb.SelectedIndexChanged
         If lastlabel Is Nothing Then
             Exit Sub
         End If
@@ -378,7 +378,7 @@ Partial Public Class MME_form1
         End Select
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles class_cb.SelectedIndexChanged
+    Private Sub class_cb_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles class_cb.SelectedIndexChanged
         If lastlabel Is Nothing Then
             Exit Sub
         End If
@@ -423,7 +423,7 @@ Partial Public Class MME_form1
         End Select
     End Sub
 
-    Private Sub ComboBox6_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Gfont_cb.TextChanged
+    Private Sub Gfont_cb_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Gfont_cb.TextChanged
         If lastlabel Is Nothing Then
             Exit Sub
         End If
@@ -453,7 +453,7 @@ Partial Public Class MME_form1
         draw_background(True)
     End Sub
 
-    Private Sub ComboBox5_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuBorder_cb.SelectedIndexChanged
+    Private Sub MenuBorder_cb_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuBorder_cb.SelectedIndexChanged
         Select Case MenuBorder_cb.Text
             Case "NONE"
                 MenuPicPanel.BorderStyle = BorderStyle.None
@@ -478,7 +478,7 @@ Partial Public Class MME_form1
         check_ctrl()
     End Sub
 
-    Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Gfont_cb.SelectedIndexChanged
+    Private Sub Gfont_cb_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Gfont_cb.SelectedIndexChanged
         If loading = False Then
             label_font()
         End If
