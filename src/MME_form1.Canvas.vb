@@ -204,7 +204,6 @@ Partial Public Class MME_form1
     ''' </summary>
     Private Function new_label(Optional ByVal x As Integer = 10, Optional ByVal y As Integer = 10, Optional ByVal w As Integer = 100, Optional ByVal h As Integer = 100)
         Dim mycntrl As New System.Windows.Forms.Label
-        Dim myfont As System.Drawing.Font
         Dim tooltip1 As New ToolTip
         Dim mylastitem As Menuitem
         Dim listviewitem As System.Windows.Forms.ListViewItem
@@ -234,8 +233,7 @@ Partial Public Class MME_form1
         mycntrl.BorderStyle = BorderStyle.None
         mycntrl.BackgroundImageLayout = ImageLayout.Stretch
 
-        myfont = New System.Drawing.Font("Times New Roman", 12, FontStyle.Bold, GraphicsUnit.Pixel)
-        mycntrl.Font = myfont
+        mycntrl.Font = New System.Drawing.Font("Times New Roman", 12, FontStyle.Bold, GraphicsUnit.Pixel)
         mycntrl.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         mycntrl.BringToFront()
 
@@ -320,15 +318,12 @@ Partial Public Class MME_form1
     End Function
 
     Private Sub name_tb_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles name_tb.TextChanged
-        Dim mytooltip As ToolTip
-        Dim Menuitem As MME_form1.Menuitem
         If lastlabel Is Nothing Then Return
         ' This runs on every keystroke and saves the menu items each time.
         lastmenuitem = CType(lastlabel.Tag, Menuitem)
         lastmenuitem.Mitem.Text = name_tb.Text
         lastmenuitem.Mname = name_tb.Text
-        mytooltip = lastmenuitem.Mtooltip
-        mytooltip.SetToolTip(lastlabel, name_tb.Text)
+        lastmenuitem.Mtooltip.SetToolTip(lastlabel, name_tb.Text)
         SaveMenuItems()
 
     End Sub
@@ -458,8 +453,7 @@ Partial Public Class MME_form1
 
     Private Sub MenuName_tb_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuName_tb.TextChanged
 
-        menuname = MenuName_tb.Text
-        menuname = LTrim(RTrim(menuname))
+        menuname = Trim(MenuName_tb.Text)
         ' Item 0 of ListView1 holds the menu name, so the list must never be empty here.
         ListView1.Items(0).Text = menuname
         ' Writing back the trimmed text raises no further change once it is unchanged.
@@ -606,7 +600,6 @@ Partial Public Class MME_form1
     Private Sub mohaabasepath()
 
         Dim myreg As String
-        Dim mypath As String
         Dim folderBrowser As New FolderBrowserDialog
         ' If the game's own registry entry exists, the folder dialog starts at its main folder.
         myreg = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\2015\MOHAA", "basepath", Nothing)
@@ -621,8 +614,7 @@ Partial Public Class MME_form1
                "Example: C:\Program Files\EA GAMES\MOHAA\main     ", MsgBoxStyle.Question)
 
         If folderBrowser.ShowDialog() = DialogResult.OK Then
-            mypath = folderBrowser.SelectedPath
-            basepath = mypath
+            basepath = folderBrowser.SelectedPath
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Mohaa Menu Editor\", "basepath", folderBrowser.SelectedPath)
         Else
             ' A cancelled dialog uses c:\ without saving it, so the prompt appears again on the
@@ -634,7 +626,6 @@ Partial Public Class MME_form1
 
     Private Sub load_fonts()
 
-        Dim ex As Integer
         Dim fn As String
 
         If My.Computer.FileSystem.DirectoryExists(basepath + "\fonts") Then
@@ -647,8 +638,7 @@ Partial Public Class MME_form1
                 ' Replace is case-sensitive here, and files with other endings are added under
                 ' their full name.
                 Dim file() As String = foundFile.Split("\/", 20, StringSplitOptions.RemoveEmptyEntries)
-                ex = file.GetUpperBound(0)
-                fn = Replace(file(ex), ".RitualFont", "")
+                fn = Replace(file(file.GetUpperBound(0)), ".RitualFont", "")
                 TextEdit.ComboBox1.Items.Add(fn)
                 Gfont_cb.Items.Add(fn)
 
@@ -668,7 +658,7 @@ Partial Public Class MME_form1
     Public Function check_ctrl()
 
 
-        If lastlabel Is Nothing = False Then
+        If lastlabel IsNot Nothing Then
 
 
             If control_ck Then
@@ -679,7 +669,7 @@ Partial Public Class MME_form1
                     ' The question is asked only while loading and only once, since checkask stays
                     ' set. Answering Yes returns at once, so no clamping happens and the position
                     ' fields are not updated.
-                    If loading And checkask = False And ((New Decimal(mylabel.Width) > MenuWidth.Value) Or (New Decimal(mylabel.Height) > MenuHeight.Value) Or (New Decimal(mylabel.Top + mylabel.Height) > MenuHeight.Value) Or (New Decimal(mylabel.Left + mylabel.Width) > MenuWidth.Value)) Then
+                    If loading And checkask = False And ((mylabel.Width > MenuWidth.Value) Or (mylabel.Height > MenuHeight.Value) Or (mylabel.Top + mylabel.Height > MenuHeight.Value) Or (mylabel.Left + mylabel.Width > MenuWidth.Value)) Then
                         checkask = True
                         Dim res As MsgBoxResult
                         res = MsgBox("Force on menu is enabled and one or more items exceed menu limits" & vbCrLf & vbCrLf & "Do you want to disable it?", MsgBoxStyle.YesNo, " Force on menu alert")
@@ -695,12 +685,12 @@ Partial Public Class MME_form1
                         End If
                     End If
 
-                    If New Decimal(mylabel.Width) > MenuWidth.Value Then
+                    If mylabel.Width > MenuWidth.Value Then
                         mylabel.Width = MenuWidth.Value
 
                     End If
 
-                    If New Decimal(mylabel.Height) > MenuHeight.Value Then
+                    If mylabel.Height > MenuHeight.Value Then
                         mylabel.Height = MenuHeight.Value
                     End If
 
@@ -720,14 +710,14 @@ Partial Public Class MME_form1
                     End If
 
 
-                    If New Decimal(mylabel.Top + mylabel.Height) > MenuHeight.Value Then
+                    If mylabel.Top + mylabel.Height > MenuHeight.Value Then
                         mylabel.Top = MenuHeight.Value - mylabel.Height
 
 
                     End If
 
 
-                    If New Decimal(mylabel.Left + mylabel.Width) > MenuWidth.Value Then
+                    If mylabel.Left + mylabel.Width > MenuWidth.Value Then
 
                         mylabel.Left = MenuWidth.Value - mylabel.Width
 
@@ -756,7 +746,7 @@ Partial Public Class MME_form1
         MenuPicPanel.Height = MenuHeight.Value
         check_ctrl()
         menu_align()
-        If lastlabel Is Nothing = False Then
+        If lastlabel IsNot Nothing Then
 
             draw_background(True)
 

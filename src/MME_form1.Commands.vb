@@ -213,13 +213,13 @@ Partial Public Class MME_form1
             mtext.Text = mentry.Mboxtext
             ' The TextBox is used only to split the text into lines and join it back.
             Dim strArry As String() = mtext.Lines
-            Dim linetxt As String = image_dialog.FileName.ToString
+            Dim linetxt As String = image_dialog.FileName
             ' Makes the path relative to basepath and uses forward slashes. For example, basepath
             ' "C:\g\main" and file "C:\g\main\textures\m\bg.tga" give: shader  "textures/m/bg.tga"
             ' (with a trailing space). Both are compared with forward slashes, since Mono's paths
             ' mix them with the backslashes of basepath & "\textures".
             linetxt = Replace(Replace(linetxt, "\", "/"), Replace(basepath, "\", "/") & "/", "")
-            linetxt = "shader  """ & Replace(linetxt, "\", "/") & """ "
+            linetxt = "shader  """ & linetxt & """ "
 
             ' Every line that starts with "shader" is replaced. If no line does, the new line is
             ' appended on a new line instead.

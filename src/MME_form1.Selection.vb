@@ -62,8 +62,7 @@ Partial Public Class MME_form1
                     li.Selected = False
                 End If
             Next
-            Dim m As Object = c
-            m.selected = True
+            c.Selected = True
             lastlabel = Nothing
             lastmenuitem = Nothing
             MenuInfoPanel.Visible = True
