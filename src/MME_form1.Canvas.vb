@@ -210,8 +210,8 @@ Partial Public Class MME_form1
 
         ItemColorRandomBack = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Mohaa Menu Editor\", "ItemColorRandomBack", "false")
         ItemColorRandomFore = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Mohaa Menu Editor\", "ItemColorRandomFore", "false")
-        ItemBackColor = Color.FromArgb(CInt((My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Mohaa Menu Editor\", "ItemBackColor", &HFF1E90FFL))))
-        ItemForeColor = Color.FromArgb(CInt((My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Mohaa Menu Editor\", "ItemForeColor", &HFFFFFF00L))))
+        ItemBackColor = Color.FromArgb(CInt(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Mohaa Menu Editor\", "ItemBackColor", Color.DodgerBlue.ToArgb())))
+        ItemForeColor = Color.FromArgb(CInt(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Mohaa Menu Editor\", "ItemForeColor", Color.Yellow.ToArgb())))
 
         If ItemColorRandomBack = False Then
             mycntrl.BackColor = ItemBackColor

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Imports System.Resources
 Imports System.Runtime.InteropServices
-Imports Excaliber.IL
+Imports DevIL
 Imports System.Drawing.Imaging
 Partial Public Class MME_form1
     Inherits System.Windows.Forms.Form
