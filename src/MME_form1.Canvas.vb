@@ -586,13 +586,17 @@ Partial Public Class MME_form1
         draw_background(False)
 
         ' Mono's spin buttons raise no MouseUp on their field, as Windows' do, so the value is
-        ' applied from their own MouseClick.
+        ' applied from their own MouseClick. Mono raises KeyUp on the field's text box alone, so
+        ' Enter is taken from there.
         If Type.GetType("Mono.Runtime") IsNot Nothing Then
             For Each field As NumericUpDown In {label_left, label_top, label_width, label_height}
                 AddHandler field.Controls(0).MouseClick, AddressOf NumericUpDown_mouseup
+                AddHandler field.Controls(1).KeyUp, AddressOf NumericUpDown_KeyUp
             Next
             AddHandler bg_alpha.Controls(0).MouseClick, AddressOf NumericUpDownAlpha_mouseup
             AddHandler fg_alpha.Controls(0).MouseClick, AddressOf NumericUpDownAlpha_mouseup
+            AddHandler bg_alpha.Controls(1).KeyUp, AddressOf NumericUpDownAlpha_KeyUp
+            AddHandler fg_alpha.Controls(1).KeyUp, AddressOf NumericUpDownAlpha_KeyUp
         End If
 
     End Sub

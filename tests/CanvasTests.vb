@@ -78,6 +78,21 @@ Public Class CanvasTests
     End Sub
 
     <Fact>
+    Public Sub EnterInTheItemFields_AppliesTheTypedPositionAndAlpha()
+        Using form As MME_form1 = start()
+            Dim item As Label = draw(form, 50, 40, 120, 90)
+            ' Mono raises the key's KeyUp on the field's text box, not on the field.
+            For Each typed In {New With {.field = form.label_left, .text = "70"}, New With {.field = form.bg_alpha, .text = "0.5"}}
+                Dim box As Control = typed.field.Controls.OfType(Of TextBox).First
+                box.Text = typed.text
+                raise(box, "KeyUp", New KeyEventArgs(Keys.Enter))
+            Next
+            Assert.Equal(70, item.Left)
+            Assert.Equal(128, CInt(item.BackColor.A))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NewItem_KeepsTheTitleOfTheItemBefore()
         Using form As MME_form1 = start()
             Dim first As Label = draw(form, 20, 20, 60, 60)
